@@ -501,6 +501,10 @@ Public Class frmEditCar
         Open()
     End Sub
 
+    Private Sub QuitterToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles QuitterToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
     Private Sub tsmiCalculDev_Click(sender As System.Object, e As System.EventArgs) Handles tsmiCalculDev.Click
         CalculDev()
     End Sub
