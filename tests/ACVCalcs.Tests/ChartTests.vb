@@ -62,7 +62,7 @@ Public Class ChartTests
             Dim Ax As Axis = Chart(0).AxisX
             X.ScaleViewZP.Zoom(60, 120)
             X.ScaleViewZP.Zoom(60, 120)
-            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Chart, {EventArgs.Empty})
+            Raise(Chart, "OnDoubleClick", EventArgs.Empty)
             Assert.False(Ax.ScaleView.IsZoomed)
             ' Zooming again starts from the whole axis, as the first time.
             X.ScaleViewZP.Zoom(60, 120)

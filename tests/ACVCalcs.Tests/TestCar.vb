@@ -50,6 +50,14 @@ Friend Module TestCar
     End Function
 
     ''' <summary>
+    ''' Raises an event of Target as the system does, through its protected On... method, as for
+    ''' a form that is not shown.
+    ''' </summary>
+    Friend Sub Raise(Target As Control, OnEvent As String, Args As EventArgs)
+        Target.GetType().GetMethod(OnEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Args})
+    End Sub
+
+    ''' <summary>
     ''' Runs Action while a timer closes every message box it opens, and returns their captions,
     ''' so a message box ends the call instead of waiting for a click.
     ''' </summary>
