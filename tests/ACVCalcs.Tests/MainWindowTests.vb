@@ -6,18 +6,25 @@ Public Class MainWindowTests
         Return Main.dgvResult.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(Col.Name).Value)).ToArray()
     End Function
 
+    ''' <summary>
+    ''' The main window with the test car loaded and computed on final drive 4, from 100 to 250 km/h.
+    ''' </summary>
+    Private Shared Function Computed(Law As Integer) As Form1
+        Dim Main As New Form1
+        Main.LoadCar(SavedCar(FourGears()))
+        Main.cbPont.SelectedIndex = 1
+        Main.numV1Max.Value = 100 : Main.numVMax.Value = 250
+        Main.cbFonction.SelectedIndex = Law
+        Raise(Main.btCalculer, "OnClick", EventArgs.Empty)
+        Return Main
+    End Function
+
     <Fact>
     Public Sub LoadsACarAndComputesItsGears()
-        Using Main As New Form1
-            Main.LoadCar(SavedCar(FourGears()))
+        Using Main As Form1 = Computed(2)
             Assert.Equal({"10 / 35 (3,5)", "10 / 40 (4)"}, Main.cbPont.Items.Cast(Of String).ToArray())
             Assert.Equal(8000D, Main.numRegime.Value)
             Assert.Equal({"Rapport_finale", "Rapport", "V.Finale", "V.Linéaire", "V.Forcée"}, Main.dgvResult.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText).ToArray())
-
-            Main.cbPont.SelectedIndex = 1
-            Main.numV1Max.Value = 100 : Main.numVMax.Value = 250
-            Main.cbFonction.SelectedIndex = 2
-            Raise(Main.btCalculer, "OnClick", EventArgs.Empty)
             Assert.Equal({"1", "2", "3", "4"}, Column(Main, dgvCols.Shift))
             Assert.Equal({"5 / 12 (2,4)", "9 / 16 (1,777778)", "10 / 13 (1,3)", "25 / 24 (0,96)"}, Column(Main, dgvCols.Rapport))
             Assert.Equal({"100", "135", "184,6", "250"}, Column(Main, dgvCols.Vitesse))
@@ -29,11 +36,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ForcedSpeedIsAppliedAndAnEmptiedCellResetsIt()
-        Using Main As New Form1
-            Main.LoadCar(SavedCar(FourGears()))
-            Main.cbPont.SelectedIndex = 1
-            Main.numV1Max.Value = 100 : Main.numVMax.Value = 250
-            Raise(Main.btCalculer, "OnClick", EventArgs.Empty)
+        Using Main As Form1 = Computed(0)
             Dim Forced As DataGridViewCell = Main.dgvResult.Rows(1).Cells(dgvCols.VForcée.Name)
             Assert.False(Forced.ReadOnly)
             Forced.Value = "135"
@@ -46,10 +49,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub WheelOverTheChartZoomsTheSpeedsAroundThePointer()
-        Using Main As New Form1
-            Main.LoadCar(SavedCar(FourGears()))
-            Main.cbPont.SelectedIndex = 1
-            Raise(Main.btCalculer, "OnClick", EventArgs.Empty)
+        Using Main As Form1 = Computed(0)
             Dim Speeds As Axis = Main.ChartZP1(0).AxisX
             Dim Pointed As Double = Speeds.PixelPositionToValue(125)
             Raise(Main.ChartZP1, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 125, 100, 120))
