@@ -35,6 +35,7 @@ Public Class AxeScaleView
         If MouseWheel = 0 Then Exit Sub
 
         CurrentPos = Boundary(CurrentPos, _StartPos, _EndPos)
+        Dim StartPrevious As Double = _StartPos, EndPrevious As Double = _EndPos
 
         CurrentPosPercent = ((CurrentPos - _StartPos) / (_EndPos - _StartPos))
 
@@ -66,7 +67,12 @@ Public Class AxeScaleView
             ViewMinimum = Me.Boundary(ViewMinimum, _Axis.Minimum, _Axis.Maximum)
             ViewMaximum = MultiRound(_EndPos, _StepPos)
             ViewMaximum = Me.Boundary(ViewMaximum, _Axis.Minimum, _Axis.Maximum)
-            _Axis.ScaleView.Zoom(ViewMinimum, ViewMaximum)
+            If ViewMaximum > ViewMinimum Then
+                _Axis.ScaleView.Zoom(ViewMinimum, ViewMaximum)
+            Else
+                ' Both edges snapped to one value: the step is undone and the shown window kept.
+                _StartPos = StartPrevious : _EndPos = EndPrevious
+            End If
 
         Else
             Me.ZoomReset()

@@ -37,6 +37,7 @@ Public Class AxeScaleViewZP
             Exit Sub
         End If
         CurrentPos = Boundary(CurrentPos, _StartPos, _EndPos)
+        Dim StartPrevious As Double = _StartPos, EndPrevious As Double = _EndPos
 
         'Fait avancer le zoom plus proche de la position du pointeur de la souris
         Dim Ratio As Double = (CurrentPos - _StartPos) / (_EndPos - _StartPos)
@@ -66,7 +67,13 @@ Public Class AxeScaleViewZP
             StartPos = Boundary(StartPos, _Axis.Minimum, _Axis.Maximum)
             Dim EndPos As Double = MultiRound(_EndPos, _StepPos)
             EndPos = Boundary(EndPos, _Axis.Minimum, _Axis.Maximum)
-            _Axis.ScaleView.Zoom(StartPos, EndPos)
+            If EndPos > StartPos Then
+                _Axis.ScaleView.Zoom(StartPos, EndPos)
+            Else
+                ' A window narrower than StepPos can snap both ends to one value: the step is
+                ' undone and the shown window kept.
+                _StartPos = StartPrevious : _EndPos = EndPrevious
+            End If
         Else
             ZoomReset()
         End If

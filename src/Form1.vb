@@ -144,6 +144,7 @@ Public Class Form1
     Private Sub tsmiEditer_Click(sender As System.Object, e As System.EventArgs) Handles tsmiEditer.Click
         Dim f As frmEditCar = If(_File Is Nothing, New frmEditCar(), New frmEditCar(_File))
         f.ShowDialog()
+        f.Dispose()
         If _File IsNot Nothing Then LoadCar(_File)
     End Sub
 

@@ -47,7 +47,8 @@ Module ImportGearsCars
             If Not NomCarClip = parts(0) Then
                 force_new_car = True
             End If
-            If Not TypeGearSetOld = parts(1) Then
+            ' A new car also starts a new set, even when its first set has the previous type.
+            If force_new_car OrElse Not TypeGearSetOld = parts(1) Then
                 force_new_set = True
             End If
 
@@ -89,8 +90,9 @@ Module ImportGearsCars
                         Car = New Car
                     End If
                 Catch ex As Exception
-                    ' A failed save is counted, not raised, and the import continues.
+                    ' A failed save is counted, not raised, and the import continues with a new car.
                     cpterr += 1
+                    Car = New Car
                 End Try
             End If
 
@@ -120,7 +122,9 @@ Module ImportGearsCars
 
             cpt += 1
         Next
-        ' The last set is added without the empty check, then the last car is saved.
+        ' The last set is added without the empty check, then the last car is saved; a last car
+        ' of a single row has not had its name and defaults yet.
+        Car.Name = NomCarClip : Car.MaxRPM = 7000 : Car.MaxRPMTorque = 5000 : Car.Developement = 2.2
         If TypeGearSetOld = "P" Then
             Car.Pont.Add(GearSet)
         Else

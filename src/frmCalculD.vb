@@ -78,8 +78,9 @@ Public Class frmCalculD
 
     Private Sub btOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btOK.Click
 
-        ' Stores the rounded value that the label shows.
-        _Car.Developement = _d
+        ' Stores the rounded value that the label shows, unless a zero engine speed made it
+        ' infinite or NaN.
+        If Not (Single.IsInfinity(_d) OrElse Single.IsNaN(_d)) Then _Car.Developement = _d
         Me.Close()
     End Sub
 
@@ -106,6 +107,7 @@ Public Class frmCalculD
             End If
         End If
         calculForm.Close()
+        calculForm.Dispose()
     End Sub
 
     Private Sub btCalcGear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCalcGear.Click
@@ -126,6 +128,7 @@ Public Class frmCalculD
             End If
         End If
         calculForm.Close()
+        calculForm.Dispose()
     End Sub
 
 End Class

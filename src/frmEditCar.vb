@@ -45,7 +45,11 @@ Public Class frmEditCar
         UILoadCar(CurrentCar)
     End Sub
 
+    ''' <summary>
+    ''' A file that fails to load or to show gives the previous car and file back, shown again.
+    ''' </summary>
     Private Sub Open(ByVal File As String)
+        Dim PreviousFile As String = CurrentFile, PreviousCar As Car = CurrentCar, PreviousDirty As Boolean = IsDirty
         CurrentFile = File
 
         'Read file
@@ -59,6 +63,8 @@ Public Class frmEditCar
             UILoadCar(CurrentCar)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Erreur de chargement", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            CurrentFile = PreviousFile : CurrentCar = PreviousCar
+            UILoadCar(CurrentCar) : DirtyState(PreviousDirty)
         End Try
     End Sub
 
@@ -221,6 +227,7 @@ Public Class frmEditCar
     Private Sub tbDevelopment_Validated(sender As Object, e As System.EventArgs) Handles tbDevelopment.Validated
         CurrentCar.Developement = tbDevelopment.Text
         DirtyState(True)
+        AfficheVitesse(sender, e)
     End Sub
 
     Private Sub tbDevelopment_TextChanged(sender As Object, e As System.EventArgs) Handles tbDevelopment.TextChanged
@@ -425,14 +432,17 @@ Public Class frmEditCar
 
     ''' <summary>
     ''' The dialog gets CurrentCar. On OK the development is read back from the car. Setting the
-    ''' text refreshes the speed through TextChanged but does not run Validated.
+    ''' text refreshes the speed through TextChanged but does not run Validated, so the car is
+    ''' marked dirty here.
     ''' </summary>
     Private Sub CalculDev()
         Dim f As New frmCalculD(CurrentCar)
         Dim Result As Integer = f.ShowDialog()
         If Result = DialogResult.OK Then
             tbDevelopment.Text = CurrentCar.Developement
+            DirtyState(True)
         End If
+        f.Dispose()
     End Sub
 
     Private Sub SaveAs()
@@ -456,6 +466,9 @@ Public Class frmEditCar
             Dim file As String = .FileName
 
             ModSerializer.SaveXmlData(file, CurrentCar)
+            CurrentFile = file
+            Me.Text = String.Format("Editer une voiture : {0}", Path.GetFileName(CurrentFile))
+            DirtyState(False)
         End With
 
     End Sub
@@ -469,6 +482,7 @@ Public Class frmEditCar
             SaveAs()
         Else
             ModSerializer.SaveXmlData(CurrentFile, CurrentCar)
+            DirtyState(False)
         End If
     End Sub
 #End Region
@@ -578,7 +592,7 @@ Public Class frmEditCar
     End Sub
 
     ''' <summary>
-    ''' ResultGear is read after ShowDialog returns. The form is closed on every path.
+    ''' ResultGear is read after ShowDialog returns. The form is closed and disposed on every path.
     ''' </summary>
     Private Sub btCalcGear_Click(sender As System.Object, e As System.EventArgs) Handles btCalcGear.Click
         Dim f As New frmCalculG
@@ -591,13 +605,14 @@ Public Class frmEditCar
             End If
         End If
         f.Close()
+        f.Dispose()
     End Sub
 
     Private Sub tbDevelopment_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbDevelopment.KeyPress
-        ' A typed dot is replaced by a comma. IsNumeric and the string-to-number assignment in
-        ' tbDevelopment_Validated both follow the current culture's decimal separator.
+        ' A typed dot is replaced by the current culture's decimal separator, which IsNumeric and
+        ' the string-to-number assignment in tbDevelopment_Validated both follow.
         If (e.KeyChar = "."c) Then
-            CType(sender, TextBox).SelectedText = ","
+            CType(sender, TextBox).SelectedText = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
             e.Handled = True
         End If
     End Sub

@@ -30,7 +30,12 @@ Public Class ChartTests
             Assert.Equal({10.0, 250}, View(Ax))
             X.ScaleViewZP.Zoom(60, 120)
             Assert.Equal({20.0, 210}, View(Ax))
-            For i As Integer = 1 To 10
+            ' Past StepPos both ends would snap to one value: the last window, a step wide, stays.
+            For i As Integer = 1 To 30
+                X.ScaleViewZP.Zoom(60, 120)
+            Next
+            Assert.Equal({60.0, 70}, View(Ax))
+            For i As Integer = 1 To 30
                 X.ScaleViewZP.Zoom(60, -120)
             Next
             Assert.False(Ax.ScaleView.IsZoomed)
@@ -81,6 +86,10 @@ Public Class ChartTests
         Assert.Equal({60.0, 300}, View(Area.AxisX))
         Scale.SetPosition(-50)
         Assert.Equal({0.0, 240}, View(Area.AxisX))
+        For i As Integer = 1 To 30
+            Scale.Zoom(60, 120)
+        Next
+        Assert.Equal(10.0, Area.AxisX.ScaleView.ViewMaximum - Area.AxisX.ScaleView.ViewMinimum)
         Scale.ZoomReset()
         Assert.False(Area.AxisX.ScaleView.IsZoomed)
     End Sub

@@ -59,6 +59,49 @@ Public Class FormTests
     End Sub
 
     <Fact>
+    Public Sub EditCar_TypedDevelopmentTakesTheCultureSeparatorAndGivesTheSpeed()
+        Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Using Editor As New frmEditCar(SavedCar(FourGears()))
+                Editor.Show()
+                Editor.lbPonts.SelectedIndex = 0 : Editor.lbGearset.SelectedIndex = 0 : Editor.lbGears.SelectedIndex = 1
+                Assert.Equal("100 km/h", Editor.lblVitesse.Text)
+                Editor.tbDevelopment.Text = "3" : Editor.tbDevelopment.SelectionStart = 1
+                Raise(Editor.tbDevelopment, "OnKeyPress", New KeyPressEventArgs("."c))
+                Editor.tbDevelopment.AppendText("5")
+                Assert.Equal("3.5", Editor.tbDevelopment.Text)
+                Raise(Editor.tbDevelopment, "OnValidated", EventArgs.Empty)
+                Assert.Equal("175 km/h", Editor.lblVitesse.Text)
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A file that is not a car, then a car without final drive, which fails while it is shown.
+    ''' </summary>
+    <Fact>
+    Public Sub EditCar_AFailedOpenKeepsThePreviousCarFileAndEvents()
+        Dim Bad As String = IO.Path.Combine(NewFolder(), "bad.xml")
+        IO.File.WriteAllText(Bad, "pas une voiture")
+        Dim NoPont As Car = FourGears()
+        NoPont.Pont.Clear()
+        For Each File As String In {Bad, SavedCar(NoPont)}
+            Dim Editor As frmEditCar = Nothing
+            Assert.Equal({"Erreur de chargement"}, CloseMessageBoxes(Sub() Editor = New frmEditCar(File)))
+            Using Editor
+                Editor.Show()
+                Assert.Equal("Editer une voiture : (Nouvelle)", Editor.Text)
+                Assert.Equal("Voiture1", Editor.tbNom.Text)
+                Editor.tbNom.Text = "Autre"
+                Assert.True(Editor.EnregistrerToolStripButton.Enabled)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub CalculD_OkStoresTheRoundedDevelopment()
         Dim C As Car = FourGears()
         Using Calc As New frmCalculD(C)
@@ -105,7 +148,7 @@ Public Class FormTests
     Public Sub Import_WritesOneFilePerCarWithItsSets()
         Dim Folder As String = NewFolder()
         Dim Rows As String() = {
-            "Alpha P x x 10 40", "Alpha P x x 10 35", "Alpha 1 x x 10 30", "Alpha 1 x x 10 28", "Alpha 2 x x 10 20",
+            "Alpha 1 x x 10 30", "Alpha 1 x x 10 28", "Alpha 2 x x 10 20", "Alpha P x x 10 40", "Alpha P x x 10 35",
             "Beta P x x 9 36", "Beta 1 x x 10 25", "Beta 2 x x 10 15", "Beta 2 x x 10 16"}
         Clipboard.SetText(String.Join(Environment.NewLine, Rows.Select(Function(r) r.Replace(" ", vbTab))))
         Dim Before As String = Environment.CurrentDirectory
