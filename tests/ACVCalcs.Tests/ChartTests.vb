@@ -89,7 +89,7 @@ Public Class ChartTests
         For i As Integer = 1 To 30
             Scale.Zoom(60, 120)
         Next
-        Assert.Equal(10.0, Area.AxisX.ScaleView.ViewMaximum - Area.AxisX.ScaleView.ViewMinimum)
+        Assert.Equal({60.0, 70}, View(Area.AxisX))
         Scale.ZoomReset()
         Assert.False(Area.AxisX.ScaleView.IsZoomed)
     End Sub
