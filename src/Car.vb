@@ -3,7 +3,7 @@ Public Class Car
 
     Private _Name As String 'Nom de la voiture
     Private _MaxRPM As Integer 'Regime moteur max
-    Private _MaxTorque As Integer 'Regime moteur maximisant le couple
+    Private _MaxRPMTorque As Integer 'Regime moteur maximisant le couple
     Private _Developement As Single 'Developement (la circonference du rayon de la roue) du vehicule en mètre
     Private _Pont As List(Of GearSet)
     Private _Gears As List(Of GearSet)
@@ -41,15 +41,12 @@ Public Class Car
         End Set
     End Property
 
-    ''' <summary>
-    ''' Backed by _MaxTorque, whose own comment says it holds an engine speed, not a torque.
-    ''' </summary>
     Public Property MaxRPMTorque() As Integer
         Get
-            Return _MaxTorque
+            Return _MaxRPMTorque
         End Get
         Set(ByVal value As Integer)
-            _MaxTorque = value
+            _MaxRPMTorque = value
         End Set
     End Property
 
