@@ -8,7 +8,7 @@ Public Class frmEditCar
     ''' <summary>
     ''' Cancel vetoes a single close request. It is reset after every FormClosing.
     ''' </summary>
-    Private Sub frmCreateCar_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmEditCar_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Cancel Then
             e.Cancel = True
         End If
@@ -75,7 +75,7 @@ Public Class frmEditCar
     ''' </summary>
     Private Sub UILoadCar(ByVal Car As Car)
         'Stop events
-        ActiveUIEvents(False) : ACtiveUIDirtyEvents(False)
+        ActiveUIEvents(False) : ActiveUIDirtyEvents(False)
 
         'Name
         tbNom.Text = Car.Name
@@ -122,12 +122,12 @@ Public Class frmEditCar
         Me.Text = String.Format("Editer une voiture : {0}", DisplayFilename)
 
         'Start events
-        ActiveUIEvents(True) : ACtiveUIDirtyEvents(True)
+        ActiveUIEvents(True) : ActiveUIDirtyEvents(True)
         'No dirty
         DirtyState(False)
     End Sub
 
-    Private Sub frmCreateCar_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmEditCar_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 
@@ -178,7 +178,7 @@ Public Class frmEditCar
     ''' tbDevelopment is not listed here. Its dirty state is set in tbDevelopment_Validated, once
     ''' the value has passed validation.
     ''' </summary>
-    Private Sub ACtiveUIDirtyEvents(ByVal Enabled As Boolean)
+    Private Sub ActiveUIDirtyEvents(ByVal Enabled As Boolean)
         If Enabled Then
             AddHandler tbNom.TextChanged, AddressOf DirtyEvent
             AddHandler numRegime.ValueChanged, AddressOf DirtyEvent
