@@ -25,10 +25,8 @@ Module modDataGridView
     ''' for ComboBox.
     ''' </summary>
     Public Sub BuildColonnes(ByVal DataGridView As DataGridView, ByVal TypeOfColumn As TypeOfColumn, ByVal Name As String, ByVal HeaderText As String, ByVal ToolTiptext As String, ByVal Width As Integer, ByVal Rezizable As Boolean, ByVal Read_Only As Boolean, ByVal Visible As Boolean, ByVal ModeBuildColumn As ModeBuildColumn, Optional Position As Integer = 0, Optional DataSource As Object = Nothing, Optional DisplayMember As String = Nothing, Optional ValueMember As String = Nothing, Optional AlignRight As Boolean = False)
-        Dim ireturn As Integer
-
         Dim BackColor_Read_Only As Color
-        Dim BackColorContentAlignment As DataGridViewContentAlignment
+        Dim CellAlignment As DataGridViewContentAlignment
 
         ' Without Read_Only the colour stays Color.Empty, which lets the grid's own default back
         ' colour show.
@@ -39,7 +37,7 @@ Module modDataGridView
         ' Without AlignRight the alignment stays NotSet and is inherited from the grid; only
         ' Button and TextBox columns apply it.
         If AlignRight Then
-            BackColorContentAlignment = DataGridViewContentAlignment.MiddleRight
+            CellAlignment = DataGridViewContentAlignment.MiddleRight
         End If
 
         Select Case TypeOfColumn
@@ -54,7 +52,7 @@ Module modDataGridView
                 newButtonColumn.ReadOnly = Read_Only
                 newButtonColumn.DefaultCellStyle.BackColor = BackColor_Read_Only
                 newButtonColumn.Visible = Visible
-                newButtonColumn.DefaultCellStyle.Alignment = BackColorContentAlignment
+                newButtonColumn.DefaultCellStyle.Alignment = CellAlignment
                 newButtonColumn.FlatStyle = FlatStyle.Popup
                 ' Button, Link, ComboBox and CheckBox columns are made sortable here; TextBox and
                 ' Image keep their type's default sort mode.
@@ -63,7 +61,7 @@ Module modDataGridView
                 ' between 0 and the current column count or Columns.Insert throws.
                 Select Case ModeBuildColumn
                     Case modDataGridView.ModeBuildColumn.Add
-                        ireturn = DataGridView.Columns.Add(newButtonColumn)
+                        DataGridView.Columns.Add(newButtonColumn)
                     Case modDataGridView.ModeBuildColumn.Insert
                         DataGridView.Columns.Insert(Position, newButtonColumn)
                 End Select
@@ -79,11 +77,11 @@ Module modDataGridView
                 newTextBoxColumn.ReadOnly = Read_Only
                 newTextBoxColumn.DefaultCellStyle.BackColor = BackColor_Read_Only
                 newTextBoxColumn.Visible = Visible
-                newTextBoxColumn.DefaultCellStyle.Alignment = BackColorContentAlignment
+                newTextBoxColumn.DefaultCellStyle.Alignment = CellAlignment
 
                 Select Case ModeBuildColumn
                     Case modDataGridView.ModeBuildColumn.Add
-                        ireturn = DataGridView.Columns.Add(newTextBoxColumn)
+                        DataGridView.Columns.Add(newTextBoxColumn)
                     Case modDataGridView.ModeBuildColumn.Insert
                         DataGridView.Columns.Insert(Position, newTextBoxColumn)
                 End Select
@@ -105,47 +103,47 @@ Module modDataGridView
 
 
             Case modDataGridView.TypeOfColumn.Link
-                Dim newCheckBoxColumn As New DataGridViewLinkColumn
-                newCheckBoxColumn.DataPropertyName = Name
-                newCheckBoxColumn.Name = Name
-                newCheckBoxColumn.HeaderText = HeaderText
-                newCheckBoxColumn.Width = Width
-                newCheckBoxColumn.Resizable = If(Rezizable, DataGridViewTriState.True, DataGridViewTriState.False)
-                newCheckBoxColumn.ToolTipText = ToolTiptext
-                newCheckBoxColumn.ReadOnly = Read_Only
-                newCheckBoxColumn.DefaultCellStyle.BackColor = BackColor_Read_Only
-                newCheckBoxColumn.Visible = Visible
-                newCheckBoxColumn.SortMode = DataGridViewColumnSortMode.Automatic
+                Dim newLinkColumn As New DataGridViewLinkColumn
+                newLinkColumn.DataPropertyName = Name
+                newLinkColumn.Name = Name
+                newLinkColumn.HeaderText = HeaderText
+                newLinkColumn.Width = Width
+                newLinkColumn.Resizable = If(Rezizable, DataGridViewTriState.True, DataGridViewTriState.False)
+                newLinkColumn.ToolTipText = ToolTiptext
+                newLinkColumn.ReadOnly = Read_Only
+                newLinkColumn.DefaultCellStyle.BackColor = BackColor_Read_Only
+                newLinkColumn.Visible = Visible
+                newLinkColumn.SortMode = DataGridViewColumnSortMode.Automatic
                 Select Case ModeBuildColumn
                     Case modDataGridView.ModeBuildColumn.Add
-                        ireturn = DataGridView.Columns.Add(newCheckBoxColumn)
+                        DataGridView.Columns.Add(newLinkColumn)
                     Case modDataGridView.ModeBuildColumn.Insert
-                        DataGridView.Columns.Insert(Position, newCheckBoxColumn)
+                        DataGridView.Columns.Insert(Position, newLinkColumn)
                 End Select
 
             Case modDataGridView.TypeOfColumn.ComboBox
-                Dim newComboBoxColum As New DataGridViewComboBoxColumn
-                newComboBoxColum.DataPropertyName = Name
-                newComboBoxColum.Name = Name
-                newComboBoxColum.HeaderText = HeaderText
-                newComboBoxColum.Width = Width
-                newComboBoxColum.Resizable = If(Rezizable, DataGridViewTriState.True, DataGridViewTriState.False)
-                newComboBoxColum.ToolTipText = ToolTiptext
-                newComboBoxColum.ReadOnly = Read_Only
-                newComboBoxColum.DefaultCellStyle.BackColor = BackColor_Read_Only
-                newComboBoxColum.Visible = Visible
+                Dim newComboBoxColumn As New DataGridViewComboBoxColumn
+                newComboBoxColumn.DataPropertyName = Name
+                newComboBoxColumn.Name = Name
+                newComboBoxColumn.HeaderText = HeaderText
+                newComboBoxColumn.Width = Width
+                newComboBoxColumn.Resizable = If(Rezizable, DataGridViewTriState.True, DataGridViewTriState.False)
+                newComboBoxColumn.ToolTipText = ToolTiptext
+                newComboBoxColumn.ReadOnly = Read_Only
+                newComboBoxColumn.DefaultCellStyle.BackColor = BackColor_Read_Only
+                newComboBoxColumn.Visible = Visible
                 ' Items come from DataSource; ValueMember gives the stored cell value and
                 ' DisplayMember the shown text.
-                newComboBoxColum.FlatStyle = FlatStyle.Flat
-                newComboBoxColum.DataSource = DataSource
-                newComboBoxColum.DisplayMember = DisplayMember
-                newComboBoxColum.ValueMember = ValueMember
-                newComboBoxColum.SortMode = DataGridViewColumnSortMode.Automatic
+                newComboBoxColumn.FlatStyle = FlatStyle.Flat
+                newComboBoxColumn.DataSource = DataSource
+                newComboBoxColumn.DisplayMember = DisplayMember
+                newComboBoxColumn.ValueMember = ValueMember
+                newComboBoxColumn.SortMode = DataGridViewColumnSortMode.Automatic
                 Select Case ModeBuildColumn
                     Case modDataGridView.ModeBuildColumn.Add
-                        ireturn = DataGridView.Columns.Add(newComboBoxColum)
+                        DataGridView.Columns.Add(newComboBoxColumn)
                     Case modDataGridView.ModeBuildColumn.Insert
-                        DataGridView.Columns.Insert(Position, newComboBoxColum)
+                        DataGridView.Columns.Insert(Position, newComboBoxColumn)
                 End Select
 
             Case modDataGridView.TypeOfColumn.CheckBox
@@ -162,7 +160,7 @@ Module modDataGridView
                 newCheckBoxColumn.SortMode = DataGridViewColumnSortMode.Automatic
                 Select Case ModeBuildColumn
                     Case modDataGridView.ModeBuildColumn.Add
-                        ireturn = DataGridView.Columns.Add(newCheckBoxColumn)
+                        DataGridView.Columns.Add(newCheckBoxColumn)
                     Case modDataGridView.ModeBuildColumn.Insert
                         DataGridView.Columns.Insert(Position, newCheckBoxColumn)
                 End Select
@@ -182,7 +180,7 @@ Module modDataGridView
                 newImageColumn.Visible = Visible
                 Select Case ModeBuildColumn
                     Case modDataGridView.ModeBuildColumn.Add
-                        ireturn = DataGridView.Columns.Add(newImageColumn)
+                        DataGridView.Columns.Add(newImageColumn)
                     Case modDataGridView.ModeBuildColumn.Insert
                         DataGridView.Columns.Insert(Position, newImageColumn)
                 End Select
