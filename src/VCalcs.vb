@@ -288,10 +288,10 @@ Public Class VCalcs
             ListMesureLog10.Add(MesLog10)
         Next
         'Redimension de 1-4 à V1Max-VMax
-        Dim LogM10 As Single = Log10(ELog10Min)
-        Dim LogM20 As Single = Log10(ELog10Max)
+        Dim Log10Min As Single = Log10(ELog10Min)
+        Dim Log10Max As Single = Log10(ELog10Max)
         Dim ListMesureR As New List(Of Single)
-        ListMesureR = SériesEchelleN(ListMesureLog10, LogM10, LogM20, V1Max, VMax)
+        ListMesureR = SériesEchelleN(ListMesureLog10, Log10Min, Log10Max, V1Max, VMax)
 
         Return ListMesureR
     End Function
@@ -305,25 +305,25 @@ Public Class VCalcs
     ''' Example: 4 gears from 100 to 250 give about 100, 135.7, 184.1, 250.
     ''' </summary>
     Private Function SériesVitessesExp(V1Max As Single, VMax As Single, NbVitesses As Integer) As List(Of Single)
-        Dim ELog10Min As Single = 1
-        Dim ELog10Max As Single = 5
-        Dim MesLog10 As Single
+        Dim EExp10Min As Single = 1
+        Dim EExp10Max As Single = 5
+        Dim MesExp10 As Single
 
         Dim ListMesure As New List(Of Single)
         For i As Integer = 1 To NbVitesses
             ListMesure.Add(i)
         Next
         Dim ListMesureN As New List(Of Single)
-        ListMesureN = SériesEchelleN(ListMesure, 1, NbVitesses, ELog10Min, ELog10Max)
-        Dim ListMesureLog10 As New List(Of Single)
+        ListMesureN = SériesEchelleN(ListMesure, 1, NbVitesses, EExp10Min, EExp10Max)
+        Dim ListMesureExp10 As New List(Of Single)
         For Each Vi As Single In ListMesureN
-            MesLog10 = Exp10(Vi)
-            ListMesureLog10.Add(MesLog10)
+            MesExp10 = Exp10(Vi)
+            ListMesureExp10.Add(MesExp10)
         Next
-        Dim LogM10 As Single = Exp10(ELog10Min)
-        Dim LogM20 As Single = Exp10(ELog10Max)
+        Dim Exp10Min As Single = Exp10(EExp10Min)
+        Dim Exp10Max As Single = Exp10(EExp10Max)
         Dim ListMesureR As New List(Of Single)
-        ListMesureR = SériesEchelleN(ListMesureLog10, LogM10, LogM20, V1Max, VMax)
+        ListMesureR = SériesEchelleN(ListMesureExp10, Exp10Min, Exp10Max, V1Max, VMax)
 
         Return ListMesureR
     End Function
